@@ -494,4 +494,9 @@ Public Class main
         txtdrive.Text = cbodrives.SelectedItem
     End Sub
 
+    Private Sub listrespoints_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listrespoints.SelectedIndexChanged
+        'This copies the sequence number of the selected Restore point for btnrespoints_Click to read.
+        If listrespoints.SelectedItems.Count > 0 Then lblrespoints.Text = listrespoints.SelectedItems(0).Text
+    End Sub
+
 End Class
