@@ -4,8 +4,8 @@ Public Class about
 
     Private Sub about_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim r As System.IO.StreamReader
-        ' Resolved against the current working directory, not the executable's folder.
-        Dim filename As String = "ReadMeFirst.txt"
+        ' Resolved against the executable's folder, whatever the working directory.
+        Dim filename As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReadMeFirst.txt")
         r = New System.IO.StreamReader(filename)
         info.Text = r.ReadToEnd()
         r.Close()

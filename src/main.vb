@@ -131,13 +131,13 @@ Public Class main
                 If d.RootDirectory.FullName = "Q:\" Then
                     cbodrives.Items.Remove("Q:\")
                 End If
+                'formats the amount of space available on the drive to GigaBytes and shows the total drive space
+                totAcess = Format(d.TotalSize / 1024 / 1024 / 1024, "#.0")
+                freeSpace = Format(d.TotalFreeSpace / 1024 / 1024 / 1024, "#.0")
+                ' lbltotal lies outside the client area and is not seen; defaultsettings reads it back
+                ' as a number. It holds the total of the first drive listed, which main_Load selects.
+                If cbodrives.Items.Count = 1 Then lbltotal.Text = totAcess
             End If
-            'formats the amount of space available on the drive to GigaBytes and shows the total drive space
-            totAcess = Format(drv(cbodrives.SelectedValue).TotalSize / 1024 / 1024 / 1024, "#.0")
-            freeSpace = Format(drv(cbodrives.SelectedValue).TotalFreeSpace / 1024 / 1024 / 1024, "#.0")
-            ' lbltotal lies outside the client area and is not seen; defaultsettings reads it back
-            ' as a number.
-            lbltotal.Text = totAcess
         Next
 
     End Sub
@@ -154,7 +154,8 @@ Public Class main
         'This is the time controled tactic that I used as a very simple progress bar.
         If Value = 0 Then
             ' The only sleep in the recursion, so each call blocks for three seconds whatever
-            ' Value is.
+            ' Value is; the form's messages are handled first, so what it shows is repainted.
+            Application.DoEvents()
             System.Threading.Thread.Sleep(3000)
             Return 1
         Else
@@ -164,8 +165,9 @@ Public Class main
         End If
     End Function
     ''' <summary>
-    ''' A WinForms Timer ticks on the UI thread, so the sleeps in Restoring freeze the form. This
-    ''' sub has no Handles clause, so it runs on a tick only where it is attached with AddHandler.
+    ''' A WinForms Timer ticks on the UI thread, so the form handles its messages before each sleep
+    ''' here and in Restoring. This sub has no Handles clause, so it runs on a tick only where it is
+    ''' attached with AddHandler.
     ''' </summary>
     Public Sub timrres_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'this is a simple timer i used rather than a counter or loop this will start then end.
@@ -200,6 +202,7 @@ Public Class main
                 ' Each branch disables the timer so a further tick does not create another point.
                 timrres.Enabled = False
                 listrespoints.Items.Clear()
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(3000)
                 ListResPnts()
                 progress.Value = 0
@@ -239,13 +242,14 @@ Public Class main
         Try
             ' The defaults 1, 00, 00, 00 give 86400 seconds; the most the boxes allow, 7 days
             ' 23:59 and 99 seconds, gives 691239, well inside Int32. A blank or non-numeric box
-            ' leaves srinterval at 0, and that 0 is still written below.
+            ' shows the message below and nothing is written.
             srinterval = Convert.ToInt32(txtday.Text) * 86400 + _
                                  Convert.ToInt32(txthour.Text) * 3600 + _
                                  Convert.ToInt32(txtminute.Text) * 60 + _
                                  Convert.ToInt32(txtsecond.Text)
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed, check your time settings and try again")
+            Exit Sub
         End Try
 
         Try
@@ -264,10 +268,11 @@ Public Class main
         Dim srinterval As Integer = 0
         Try
             ' 90 days gives 7776000 seconds. txtday2 has no key or range check, so non-numbers are
-            ' caught only here, and 0 is then written.
+            ' caught only here, and nothing is then written.
             srinterval = Convert.ToInt32(txtday2.Text) * 86400
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed, check your time settings and try again")
+            Exit Sub
         End Try
 
         Try
@@ -310,6 +315,7 @@ Public Class main
         Dim myString As String = myStreamReader.ReadToEnd()
 
         myStreamReader.Close()
+        myprocess.Close()
     End Sub
 
     ''' <summary>
@@ -354,6 +360,9 @@ Public Class main
         ' selected row is removed even when several are selected.
         RPIndex = listrespoints.SelectedItems(0).Text
         iResult = SRRemoveRestorePoint(RPIndex)
+        If iResult <> 0 Then
+            MsgBox("There was a problem deleting the Restore Point. Check your settings and try again", MsgBoxStyle.OkOnly)
+        End If
 
         ManObjSR = New System.Management.ManagementClass("\\.\root\default", "systemrestore", New System.Management.ObjectGetOptions())
         listrespoints.Items.Clear()
@@ -366,11 +375,18 @@ Public Class main
         Dim returnResult
         Dim wmi = New Object
         Dim intPresent As Integer
+        If listrespoints.SelectedItems.Count = 0 Then
+            Exit Sub
+        End If
         intPresent = lblrespoints.Text
         wmi = GetObject("winmgmts:\\.\root\Default:SystemRestore")
-        ' The restart is started with no delay whatever Restore returned.
+        ' The restart is started with no delay, and only when Restore succeeded.
         returnResult = wmi.Restore(intPresent)
-        Diagnostics.Process.Start("shutdown", "-r -t 00")
+        If returnResult = 0 Then
+            Diagnostics.Process.Start("shutdown", "-r -t 00")
+        Else
+            MsgBox("There was a problem restoring the Restore Point. Check your settings and try again", MsgBoxStyle.OkOnly)
+        End If
     End Sub
     'These are the three simple ways that will prevent anything out of range in getting into the settings for the restore point creation time.
     Private Sub txtday_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtday.TextChanged
@@ -473,10 +489,11 @@ Public Class main
         Dim cmdtrd As New System.Threading.Thread(AddressOf GETCMD)
         Dim liPercent As Integer = "5"
         ' Integer conversion rounds half to even, so "238.5" becomes 238; (238 / 100) * 5 is 11.9,
-        ' stored as 12. txtsize is not reset, so 12 is read in the unit chosen in cbosize.
+        ' stored as 12, in gigabytes as lbltotal is, so the unit goes back to GB as well.
         Dim liSize As Integer = lbltotal.Text
         Dim liCalc As Integer = (liSize / 100) * liPercent
         txtpercent.Text = liCalc
+        cbosize.SelectedIndex = 2
         txtday.Text = "1'"
         txthour.Text = "00"
         txtminute.Text = "00"

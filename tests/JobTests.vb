@@ -51,6 +51,32 @@ Public Class JobTests
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Runs the action while a timer calls tick every tenth of a second; the timer ticks only while
+    ''' the forms' thread handles its messages.
+    ''' </summary>
+    Private Shared Sub Meanwhile(ByVal tick As Action, ByVal action As Action)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub() tick()
+            timer.Start()
+            action()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action, closing each message box that it shows, and returns how many it showed.
+    ''' </summary>
+    Private Shared Function Messages(ByVal action As Action) As Integer
+        Dim shown = 0
+        Meanwhile(Sub()
+                      For Each box In Application.OpenForms.OfType(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                          box.Close()
+                          shown += 1
+                      Next
+                  End Sub, action)
+        Return shown
+    End Function
+
     Private Shared Function Refused(ByVal box As TextBox, ByVal key As Char) As Boolean
         Dim e As New KeyPressEventArgs(key)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {e})
@@ -79,7 +105,9 @@ Public Class JobTests
         Dim form = Start()
         form.btnmkpoints.PerformClick()
         Forms.nameit.txtname.Text = "Before update"
-        Forms.nameit.btnmkpoints2.PerformClick()
+        Dim shown As New List(Of Integer)
+        Meanwhile(Sub() shown.Add(form.progress.Value), Sub() Forms.nameit.btnmkpoints2.PerformClick())
+        Assert.Equal({33, 66, 100}, shown.Distinct().Where(Function(v) v > 0))
         Assert.False(Forms.nameit.Visible)
         Assert.StartsWith("Restore Point generated at", form.Text)
         Assert.Equal({"1", "Before update", "Manual"}, Cells(form, 0).Where(Function(c, i) i <> 1))
@@ -118,7 +146,13 @@ Public Class JobTests
 
     <Fact>
     Public Sub RestoreRestoresTheSelectedPointAndRestarts()
-        Dim form = Start(16, 16)
+        Dim form = Start()
+        form.btnrespoints.PerformClick()
+        form.listrespoints.Items(0).Selected = True
+        Assert.Equal(1, Messages(Sub() form.btnrespoints.PerformClick()))
+        Assert.False(File.Exists("Shutdown"))
+
+        form = Start(16, 16)
         form.listrespoints.Items(1).Selected = True
         form.btnrespoints.PerformClick()
         Assert.Equal("2", File.ReadAllText("PendingRestore"))
@@ -140,6 +174,12 @@ Public Class JobTests
         Assert.Equal(183845, Setting("RPGlobalInterval"))
         Assert.Equal(2592000, Setting("RPLifeInterval"))
         Assert.Equal("For=C:\ On=C:\ MaxSize=7MB", Written("ShadowStorage"))
+
+        form.txthour.Text = ""
+        form.txtday2.Text = ""
+        Assert.Equal(2, Messages(Sub() form.btnchange.PerformClick()))
+        Assert.Equal(183845, Setting("RPGlobalInterval"))
+        Assert.Equal(2592000, Setting("RPLifeInterval"))
     End Sub
 
     <Fact>
@@ -150,8 +190,11 @@ Public Class JobTests
         form.txtday.Text = "3"
         form.txtday2.Text = "10"
         form.lbltotal.Text = "200"
+        form.cbosize.SelectedIndex = 1
+        form.txtdrive.Text = "C:\"
         form.btndefault.PerformClick()
-        Assert.Equal({"10", "1", "00", "00", "00", "90"}, {form.txtpercent.Text, form.txtday.Text, form.txthour.Text, form.txtminute.Text, form.txtsecond.Text, form.txtday2.Text})
+        Assert.Equal({"10", "GB", "1", "00", "00", "00", "90"}, {form.txtpercent.Text, form.txtsize.Text, form.txtday.Text, form.txthour.Text, form.txtminute.Text, form.txtsecond.Text, form.txtday2.Text})
+        Assert.Equal("For=C:\ On=C:\ MaxSize=10GB", Written("ShadowStorage"))
         Assert.Equal(86400, Setting("RPGlobalInterval"))
         Assert.Equal(7776000, Setting("RPLifeInterval"))
     End Sub
@@ -173,7 +216,13 @@ Public Class JobTests
     <Fact>
     Public Sub AboutShowsReadMeFirst()
         Dim form = Start()
-        form.btnabout.PerformClick()
+        Dim folder = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Try
+            form.btnabout.PerformClick()
+        Finally
+            Environment.CurrentDirectory = folder
+        End Try
         Assert.Equal(File.ReadAllText("ReadMeFirst.txt").Trim(), Forms.about.info.Text.Trim())
         Forms.about.btnclose.PerformClick()
         Assert.False(Forms.about.Visible)
