@@ -3,7 +3,6 @@ Imports System.IO
 Imports System.Security
 Imports System.ComponentModel
 Imports Microsoft.Win32
-Imports System.Management
 Imports System.Threading.Thread
 Imports System.Math
 Imports System.Runtime.InteropServices
@@ -352,7 +351,6 @@ Public Class main
         'This will delete the Restore point that has been selected.
         Dim RPIndex As Integer
         Dim iResult As Integer
-        Dim ManObjSR As System.Management.ManagementClass
         If listrespoints.SelectedItems.Count = 0 Then
             Exit Sub
         End If
@@ -364,7 +362,6 @@ Public Class main
             MsgBox("There was a problem deleting the Restore Point. Check your settings and try again", MsgBoxStyle.OkOnly)
         End If
 
-        ManObjSR = New System.Management.ManagementClass("\\.\root\default", "systemrestore", New System.Management.ObjectGetOptions())
         listrespoints.Items.Clear()
         'This will create the list view again after the list view is cleared.
         ListResPnts()
