@@ -36,7 +36,6 @@ Public Class main
     ''' </summary>
     Public Sub ListResPnts()
         'This Function Gets all of the restore points for the listview, Then lists them in that Listview.
-        Dim intCount As Decimal
         Dim strtime As Date
         Dim strlistitem As Object
         Dim wmi As Object
@@ -119,7 +118,6 @@ Public Class main
         'this imports all of the drives on the system
         Dim drv As DriveInfo() = IO.DriveInfo.GetDrives
         Dim d As DriveInfo
-        Dim freeSpace As String
         Dim totAcess As String
         'this copys the name of all of the drives visable then adds them to the combobox. 
         For Each d In drv
@@ -130,9 +128,8 @@ Public Class main
                 If d.RootDirectory.FullName = "Q:\" Then
                     cbodrives.Items.Remove("Q:\")
                 End If
-                'formats the amount of space available on the drive to GigaBytes and shows the total drive space
+                'formats the total drive space in GigaBytes
                 totAcess = Format(d.TotalSize / 1024 / 1024 / 1024, "#.0")
-                freeSpace = Format(d.TotalFreeSpace / 1024 / 1024 / 1024, "#.0")
                 ' lbltotal lies outside the client area and is not seen; defaultsettings reads it back
                 ' as a number. It holds the total of the first drive listed, which main_Load selects.
                 If cbodrives.Items.Count = 1 Then lbltotal.Text = totAcess
@@ -311,7 +308,7 @@ Public Class main
         ' Without exit, cmd keeps reading its redirected input and ReadToEnd below never returns.
         myStreamWriter.WriteLine("exit")
 
-        Dim myString As String = myStreamReader.ReadToEnd()
+        myStreamReader.ReadToEnd()
 
         myStreamReader.Close()
         myprocess.Close()
@@ -370,7 +367,7 @@ Public Class main
     Private Sub btnrespoints_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnrespoints.Click
         'This will restore back the point selected and will begin to restroe the target comutur back to the restore point that was chosen.
         Dim returnResult
-        Dim wmi = New Object
+        Dim wmi As Object
         Dim intPresent As Integer
         If listrespoints.SelectedItems.Count = 0 Then
             Exit Sub
@@ -437,7 +434,7 @@ Public Class main
     ''' Returns True, which suppresses the key, for everything but digits (codes 48-57) and
     ''' backspace (8). Pasting from the context menu raises no KeyPress and gets past this.
     ''' </summary>
-    Private Function TrapKey(ByVal KCode As String) As Boolean
+    Private Function TrapKey(ByVal KCode As Integer) As Boolean
         If (KCode >= 48 And KCode <= 57) Or KCode = 8 Then
             TrapKey = False
         Else
@@ -484,14 +481,14 @@ Public Class main
     End Sub
     Sub defaultsettings()
         Dim cmdtrd As New System.Threading.Thread(AddressOf GETCMD)
-        Dim liPercent As Integer = "5"
+        Dim liPercent As Integer = 5
         ' Integer conversion rounds half to even, so "238.5" becomes 238; (238 / 100) * 5 is 11.9,
         ' stored as 12, in gigabytes as lbltotal is, so the unit goes back to GB as well.
         Dim liSize As Integer = lbltotal.Text
         Dim liCalc As Integer = (liSize / 100) * liPercent
         txtpercent.Text = liCalc
         cbosize.SelectedIndex = 2
-        txtday.Text = "1'"
+        txtday.Text = "1"
         txthour.Text = "00"
         txtminute.Text = "00"
         txtsecond.Text = "00"
