@@ -36,59 +36,59 @@ Public Class main
     ''' </summary>
     Public Sub ListResPnts()
         'This Function Gets all of the restore points for the listview, Then lists them in that Listview.
-        Dim strtime As Date
-        Dim strlistitem As Object
+        Dim dtcreation As Date
+        Dim objrespoint As Object
         Dim wmi As Object
         Dim strdtconvert As String
-        Dim strdtoffset As Integer
+        Dim intdtoffset As Integer
         Dim strdtstring As String
-        ' wmi and strlistitem are late bound, so names such as sequencenumber are resolved at run
+        ' wmi and objrespoint are late bound, so names such as sequencenumber are resolved at run
         ' time and need Option Strict Off.
         wmi = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default")
-        For Each strlistitem In wmi.InstancesOf("SystemRestore")
+        For Each objrespoint In wmi.InstancesOf("SystemRestore")
 
             ' The sequence number is the item text in the zero-width first column; btnrmvres_Click
             ' reads it back from there, so it has to stay first.
-            listrespoints.Items.Add(strlistitem.sequencenumber)
+            listrespoints.Items.Add(objrespoint.sequencenumber)
 
-            strdtconvert = strlistitem.creationtime
+            strdtconvert = objrespoint.creationtime
             ' The timestamp has 21 characters of date and fraction, a sign at index 21 and three
             ' offset digits; the sign is kept and the digits are cut to two for the zz pattern,
             ' e.g. "+000" becomes "+00".
-            strdtoffset = Math.Abs(Integer.Parse(strdtconvert.Substring(22, 3)))
-            strdtstring = strdtoffset.ToString("D2")
+            intdtoffset = Math.Abs(Integer.Parse(strdtconvert.Substring(22, 3)))
+            strdtstring = intdtoffset.ToString("D2")
             strdtconvert = strdtconvert.Substring(0, 22) & strdtstring
-            strtime = DateTime.ParseExact(strdtconvert, "yyyyMMddHHmmss.ffffffzz", System.Globalization.CultureInfo.InvariantCulture)
+            dtcreation = DateTime.ParseExact(strdtconvert, "yyyyMMddHHmmss.ffffffzz", System.Globalization.CultureInfo.InvariantCulture)
             ' Sub-items must be added in column order: date, description, type.
-            listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add(strtime)
+            listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add(dtcreation)
 
-            listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add(strlistitem.Description)
+            listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add(objrespoint.Description)
             'This is the block of code that handles the restore point type and seeks the specicit number for the restore point type and changes it to the read value.
-            If strlistitem.restorepointtype = "0" Then
+            If objrespoint.restorepointtype = "0" Then
                 ' A type code not in this list adds no sub-item, leaving that row's type cell
                 ' blank.
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Application Install")
-            ElseIf strlistitem.restorepointtype = "1" Then
+            ElseIf objrespoint.restorepointtype = "1" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Application Uninstall")
-            ElseIf strlistitem.restorepointtype = "7" Then
+            ElseIf objrespoint.restorepointtype = "7" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Checkpoint")
-            ElseIf strlistitem.restorepointtype = "10" Then
+            ElseIf objrespoint.restorepointtype = "10" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Device Driver Install")
-            ElseIf strlistitem.restorepointtype = "11" Then
+            ElseIf objrespoint.restorepointtype = "11" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Application First Run")
-            ElseIf strlistitem.restorepointtype = "12" Then
+            ElseIf objrespoint.restorepointtype = "12" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Modify Settings")
-            ElseIf strlistitem.restorepointtype = "13" Then
+            ElseIf objrespoint.restorepointtype = "13" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Cancelled Operation")
-            ElseIf strlistitem.restorepointtype = "14" Then
+            ElseIf objrespoint.restorepointtype = "14" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Backup Recovery")
-            ElseIf strlistitem.restorepointtype = "15" Then
+            ElseIf objrespoint.restorepointtype = "15" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("System")
-            ElseIf strlistitem.restorepointtype = "16" Then
+            ElseIf objrespoint.restorepointtype = "16" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Manual")
-            ElseIf strlistitem.restorepointtype = "17" Then
+            ElseIf objrespoint.restorepointtype = "17" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Windows Update")
-            ElseIf strlistitem.restorepointtype = "18" Then
+            ElseIf objrespoint.restorepointtype = "18" Then
                 listrespoints.Items(listrespoints.Items.Count - 1).SubItems.Add("Critical Update")
             End If
         Next
@@ -118,7 +118,7 @@ Public Class main
         'this imports all of the drives on the system
         Dim drv As DriveInfo() = IO.DriveInfo.GetDrives
         Dim d As DriveInfo
-        Dim totAcess As String
+        Dim totalSpace As String
         'this copys the name of all of the drives visable then adds them to the combobox. 
         For Each d In drv
             If d.DriveType = DriveType.Fixed Then
@@ -129,10 +129,10 @@ Public Class main
                     cbodrives.Items.Remove("Q:\")
                 End If
                 'formats the total drive space in GigaBytes
-                totAcess = Format(d.TotalSize / 1024 / 1024 / 1024, "#.0")
+                totalSpace = Format(d.TotalSize / 1024 / 1024 / 1024, "#.0")
                 ' lbltotal lies outside the client area and is not seen; defaultsettings reads it back
                 ' as a number. It holds the total of the first drive listed, which main_Load selects.
-                If cbodrives.Items.Count = 1 Then lbltotal.Text = totAcess
+                If cbodrives.Items.Count = 1 Then lbltotal.Text = totalSpace
             End If
         Next
 
@@ -261,11 +261,11 @@ Public Class main
     End Sub
     Public Sub changetimetolive()
         'This Function sets the restore point time to live, It Converts the days set in the main form to seconds.
-        Dim srinterval As Integer = 0
+        Dim srlifeinterval As Integer = 0
         Try
             ' 90 days gives 7776000 seconds. txtday2 has no key or range check, so non-numbers are
             ' caught only here, and nothing is then written.
-            srinterval = Convert.ToInt32(txtday2.Text) * 86400
+            srlifeinterval = Convert.ToInt32(txtday2.Text) * 86400
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed, check your time settings and try again")
             Exit Sub
@@ -273,7 +273,7 @@ Public Class main
 
         Try
             Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\SystemRestore", True).SetValue("RPLifeInterval", _
-                                                                              srinterval, _
+                                                                              srlifeinterval, _
                                                                               RegistryValueKind.DWord)
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed")
@@ -368,14 +368,14 @@ Public Class main
         'This will restore back the point selected and will begin to restroe the target comutur back to the restore point that was chosen.
         Dim returnResult
         Dim wmi As Object
-        Dim intPresent As Integer
+        Dim intSequence As Integer
         If listrespoints.SelectedItems.Count = 0 Then
             Exit Sub
         End If
-        intPresent = lblrespoints.Text
+        intSequence = lblrespoints.Text
         wmi = GetObject("winmgmts:\\.\root\Default:SystemRestore")
         ' The restart is started with no delay, and only when Restore succeeded.
-        returnResult = wmi.Restore(intPresent)
+        returnResult = wmi.Restore(intSequence)
         If returnResult = 0 Then
             Diagnostics.Process.Start("shutdown", "-r -t 00")
         Else

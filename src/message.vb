@@ -5,15 +5,15 @@ Public Class message
     End Sub
 
     Private Sub btnenable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnenable.Click
-        Dim SystemRestore As String
+        Dim strDrive As String
         Try
 
-            SystemRestore = "C:\"
+            strDrive = "C:\"
 
             ' Only drive C: is enabled; if GetObject or Enable throws, retry is skipped and the
             ' message below shows.
             Dim objWMIService As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default:SystemRestore")
-            objWMIService.Enable(SystemRestore)
+            objWMIService.Enable(strDrive)
 
             retry()
 
